@@ -1342,10 +1342,10 @@ Public Class NewProcessTable_Activity
                 Img_ClearTable.Image = ChangeOpacity(Img_ClearTable.Image, 0.2)
                 Label2.Visible = True
                 If nez = MsgBoxResult.Yes Then
-                    galnevan_activity.ShowDialog(Me)
+                    lsv_activity.ShowDialog(Me)
                 End If
                 If nez = MsgBoxResult.No Then
-                    galnevanInternet_activity.ShowDialog(Me)
+                    lsvInternet_activity.ShowDialog(Me)
                 End If
                 If nez = MsgBoxResult.Cancel Then
                     MessageBox.Show("Приложение работает в тестовом режиме.", "")
