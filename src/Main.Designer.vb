@@ -70,7 +70,7 @@ Partial Class Main
         '
         'Label11
         '
-        Me.Label11.Font = New System.Drawing.Font("Arial", 16.0!, System.Drawing.FontStyle.Bold)
+        Me.Label11.Font = New System.Drawing.Font("Arial", 14.0!, System.Drawing.FontStyle.Bold)
         Me.Label11.ForeColor = System.Drawing.Color.DarkGreen
         Me.Label11.Location = New System.Drawing.Point(100, 20)
         Me.Label11.Name = "Label11"
@@ -269,12 +269,11 @@ Partial Class Main
         Me.Label9.Location = New System.Drawing.Point(700, 600)
         Me.Label9.Name = "Label9"
         Me.Label9.TabIndex = 2
-        Me.Label9.Text = "Доступна новая версия"
+        Me.Label9.Text = "Доступна новая версия приложения"
         '
         'Main
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(920, 640)
         Me.Controls.Add(Me.StartPanel)

@@ -35,4 +35,52 @@ Partial Public Class Main
         ' cannot be started as a process without it.
         System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo With {.FileName = "https://vendor.example/ru/normfixing/bsm-1/micro00.aspx", .UseShellExecute = True})
     End Sub
+
+    Private Sub pKartaProcessa_Click(sender As Object, e As EventArgs) Handles pKartaProcessa.Click, Label3.Click, Label4.Click
+        NewProcessTable_Activity.MdiParent = StartForm
+        NewProcessTable_Activity.Show()
+    End Sub
+
+    Private Sub pObshiSpisok_Click(sender As Object, e As EventArgs) Handles pObshiSpisok.Click, Label1.Click, Label2.Click
+        ' Look-up mode: Accept is hidden and Cancel reads "Назад".
+        eGruppa = 0
+        Elements_Layout.MdiParent = StartForm
+        Elements_Layout.Show()
+    End Sub
+
+    Private Sub pKoeffPerekr_Click(sender As Object, e As EventArgs) Handles pKoeffPerekr.Click, Label5.Click, Label6.Click
+        KoeffSovm_Activity.MdiParent = StartForm
+        KoeffSovm_Activity.Show()
+    End Sub
+
+    Private Sub pUserManual_Click(sender As Object, e As EventArgs) Handles pUserManual.Click, Label7.Click, Label8.Click
+        Help_Activity.MdiParent = StartForm
+        Help_Activity.Show()
+    End Sub
+
+    Private Sub Main_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        ' The same placement as in Main_Load.
+        StartPanel.Left = (Me.ClientSize.Width - StartPanel.Width) / 2
+        StartPanel.Top = (Screen.FromRectangle(Me.Bounds).WorkingArea.Size.Height - StartPanel.Height) / 2 - SystemInformation.CaptionHeight
+        LabelVerInfo.Left = StartPanel.Left
+        LabelVerInfo.Top = StartPanel.Top + StartPanel.Height
+        Label9.Top = LabelVerInfo.Top
+        Label9.Left = StartPanel.Left + (StartPanel.Width - Label9.Width)
+    End Sub
+
+    Private Sub Main_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' The version information downloaded at start names the current version.
+        If StartForm.sourcestring <> "" And StartForm.sourcestring.IndexOf(Application.ProductVersion) < 0 Then
+            Label9.Text = "Доступна новая версия приложения"
+            Label9.Visible = True
+        End If
+    End Sub
+
+    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click
+        System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo With {.FileName = "https://app.vendor.example", .UseShellExecute = True})
+    End Sub
+
+    Private Sub PictureBox4_Click(sender As Object, e As EventArgs) Handles PictureBox4.Click
+        If MsgBox("Завершить работу с приложением?", vbYesNo, "Внимание!") = vbYes Then End
+    End Sub
 End Class

@@ -98,7 +98,12 @@ Friend Module Ui
 
     ''' <summary>Raises a control's Click as a mouse click does.</summary>
     Public Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises an event of a control through its protected On... method, as Windows Forms does.</summary>
+    Public Sub Raise(c As Control, onMethod As String, e As EventArgs)
+        c.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
         Pump()
     End Sub
 End Module
