@@ -849,12 +849,12 @@ Public Class Elements_Layout
     End Sub
 
     ''' <summary>
-    ''' Every close runs the cancel handler, including the one from Button1 and the window's close
-    ''' box. It never sets Cancel, so the form closes whatever the answer, and only the reset of
-    ''' eVrem and eNAM depends on it.
+    ''' A close from the window's close box runs the cancel handler. Button1 and Button2 hide the
+    ''' form before they close it, so an accepted result is kept. It never sets Cancel, so the form
+    ''' closes whatever the answer, and only the reset of eVrem and eNAM depends on it.
     ''' </summary>
     Private Sub Elements_Layout_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        Button2_Click(Button2, e)
+        If Me.Visible Then Button2_Click(Button2, e)
     End Sub
 #End Region
 

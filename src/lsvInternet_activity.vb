@@ -5,8 +5,8 @@
 Public Class lsvInternet_activity
     Inherits lsv_activity
 
-    Friend WithEvents LinkLabel1 As New LinkLabel With {.Location = New Point(12, 150), .Size = New Size(330, 30),
-        .Text = "https://app.vendor.example", .TextAlign = ContentAlignment.MiddleLeft}
+    Friend WithEvents LinkLabel1 As New LinkLabel With {.Location = New Point(12, 157), .Size = New Size(330, 20),
+        .Text = "https://app.vendor.example"}
 
     Public Sub New()
         MyBase.New()
