@@ -39,6 +39,7 @@ Partial Public Class Main
     Private Sub pKartaProcessa_Click(sender As Object, e As EventArgs) Handles pKartaProcessa.Click, Label3.Click, Label4.Click
         NewProcessTable_Activity.MdiParent = StartForm
         NewProcessTable_Activity.Show()
+        NewProcessTable_Activity.Activate()
     End Sub
 
     Private Sub pObshiSpisok_Click(sender As Object, e As EventArgs) Handles pObshiSpisok.Click, Label1.Click, Label2.Click
@@ -46,16 +47,19 @@ Partial Public Class Main
         eGruppa = 0
         Elements_Layout.MdiParent = StartForm
         Elements_Layout.Show()
+        Elements_Layout.Activate()
     End Sub
 
     Private Sub pKoeffPerekr_Click(sender As Object, e As EventArgs) Handles pKoeffPerekr.Click, Label5.Click, Label6.Click
         KoeffSovm_Activity.MdiParent = StartForm
         KoeffSovm_Activity.Show()
+        KoeffSovm_Activity.Activate()
     End Sub
 
     Private Sub pUserManual_Click(sender As Object, e As EventArgs) Handles pUserManual.Click, Label7.Click, Label8.Click
         Help_Activity.MdiParent = StartForm
         Help_Activity.Show()
+        Help_Activity.Activate()
     End Sub
 
     Private Sub Main_Resize(sender As Object, e As EventArgs) Handles Me.Resize

@@ -94,7 +94,7 @@ Public Class NewProcessTable_Activity
         ' Same write-back as in the Activated handler. Whichever of the two events comes first
         ' places the value; CALC then resets Main.eVrem, so the other event does nothing.
         If Main.eVrem > 0 Then
-            CLV.CurrentCell.Value = Format(Main.eVrem, "0.###").Replace(",", ".") + vbCrLf + Main.eCod + vbCrLf + Main.eNAM
+            CLV(Main.eCol, Main.eRow).Value = Format(Main.eVrem, "0.###").Replace(",", ".") + vbCrLf + Main.eCod + vbCrLf + Main.eNAM
             Renum()
             CALC()
         End If
@@ -182,7 +182,7 @@ Public Class NewProcessTable_Activity
 
     ''' <summary>
     ''' Fills the grid with sample 1. Each entry is one row: cells 0 to 7 joined by tabs, with
-    ''' "galnevanCrLf" wherever the cell has a line break. Index 0 of the array is not used.
+    ''' "lsvCrLf" or "galnevanCrLf" wherever the cell has a line break. Index 0 of the array is not used.
     ''' </summary>
     Private Sub PrimerGenerate()
         Dim PrimerData(10) As String
@@ -260,13 +260,13 @@ Public Class NewProcessTable_Activity
                 ' tab follows it. A line may hold at most eight tabs, because column 8 is the last
                 ' one.
                 If Mid(PrimerData(c1), iLen, 1) = vbTab Then
-                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
                     SimvPhrase = ""
                     ColCount += 1
                 Else
                     SimvPhrase += Mid(PrimerData(c1), iLen, 1)
                 End If
-                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
             Next
         Next
 
@@ -410,9 +410,28 @@ Public Class NewProcessTable_Activity
     End Sub
 
     ''' <summary>
+    ''' Under Mono, AutoSizeRowsMode leaves every row one line high, and the padded cells then show
+    ''' no text, so the row is given the height of its tallest cell text here.
+    ''' </summary>
+    Private Sub CLV_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles CLV.CellValueChanged
+        If e.RowIndex < 0 Then Exit Sub
+        Dim h As Integer = CLV.RowTemplate.Height
+        For Each c As DataGridViewCell In CLV.Rows(e.RowIndex).Cells
+            Dim st As DataGridViewCellStyle = c.InheritedStyle
+            Dim t As Integer = st.Padding.Vertical + 2
+            For Each line As String In (c.Value & "").Split(vbLf)
+                t += TextRenderer.MeasureText(line, st.Font, New Size(c.OwningColumn.Width - st.Padding.Horizontal, 0), TextFormatFlags.WordBreak).Height
+            Next
+            h = Math.Max(h, t)
+        Next
+        CLV.Rows(e.RowIndex).Height = h
+    End Sub
+
+    ''' <summary>
     ''' Copies the current cell's parameters into the shared Main.e* fields and opens
     ''' Elements_Layout. Nothing is written back here. When Main.eVrem is above zero on the next
-    ''' activation, the Activated handler writes it into the cell that is still current.
+    ''' activation, the Activated handler writes it into the cell recorded here in Main.eCol and
+    ''' Main.eRow.
     ''' </summary>
     Sub editKartaCell()
         Dim sValue As String      'текст нуждающийся в разборе @ для быстрого разбора по составляющим
@@ -948,7 +967,7 @@ Public Class NewProcessTable_Activity
             End If
         Next
         '
-        For Y = 0 To CLV.Rows.Count - 1 - 1
+        For Y = 0 To CLV.Rows.Count - 1
             ' From here on the grid holds the annotated text, and SaveDATAFile writes exactly that
             ' text to a .bsm file. Reading it back works because the prefix is cut again above.
             For c = 3 To 7
@@ -1009,20 +1028,20 @@ Public Class NewProcessTable_Activity
         End If
         ' The code "Х" is split into two table entries by load. P1, P2 or P3 selects "(без)", and
         ' any other P, or none, selects "(груз)". For this code P follows another parameter, as in
-        ' "(S1;P1)", hence the search for ";P".
+        ' "(S1;P1)", and ends the group, hence the search for ";P1)".
         If NAIM_tek = "Х" Then
-            If tek.IndexOf(";P1") > 0 Or tek.IndexOf(";P2") > 0 Or tek.IndexOf(";P3") > 0 Then
-                NAIM_tek = "X(без)"
+            If tek.IndexOf(";P1)") > 0 Or tek.IndexOf(";P2)") > 0 Or tek.IndexOf(";P3)") > 0 Then
+                NAIM_tek = "Х(без)"
             Else
-                NAIM_tek = "X(груз)"
+                NAIM_tek = "Х(груз)"
             End If
         End If
         '
         If NAIM_base = "Х" Then
-            If basa.IndexOf(";P1") > 0 Or basa.IndexOf(";P2") > 0 Or basa.IndexOf(";P3") > 0 Then
-                NAIM_base = "X(без)"
+            If basa.IndexOf(";P1)") > 0 Or basa.IndexOf(";P2)") > 0 Or basa.IndexOf(";P3)") > 0 Then
+                NAIM_base = "Х(без)"
             Else
-                NAIM_base = "X(груз)"
+                NAIM_base = "Х(груз)"
             End If
         End If
         '
@@ -1312,12 +1331,12 @@ Public Class NewProcessTable_Activity
 
     Private Sub NewProcessTable_Activity_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Me.Refresh()
-        ' A positive Main.eVrem is written into the current cell as three lines: the time with a
+        ' A positive Main.eVrem is written into the edited cell as three lines: the time with a
         ' period, Main.eCod, and Main.eNAM. Example: 12.3456 becomes "12.346". CALC must run after
         ' the write, because it resets Main.eVrem; that stops the same value being written again
         ' on the next activation.
         If Main.eVrem > 0 Then
-            CLV.CurrentCell.Value = Format(Main.eVrem, "0.###").Replace(",", ".") + vbCrLf + Main.eCod + vbCrLf + Main.eNAM
+            CLV(Main.eCol, Main.eRow).Value = Format(Main.eVrem, "0.###").Replace(",", ".") + vbCrLf + Main.eCod + vbCrLf + Main.eNAM
             Renum()
             CALC()
         End If
@@ -1899,13 +1918,13 @@ Public Class NewProcessTable_Activity
             CLV.Rows.Add()
             For iLen As Integer = 1 To Len(PrimerData(c1))
                 If Mid(PrimerData(c1), iLen, 1) = vbTab Then
-                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
                     SimvPhrase = ""
                     ColCount += 1
                 Else
                     SimvPhrase += Mid(PrimerData(c1), iLen, 1)
                 End If
-                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
             Next
         Next
     End Sub
@@ -2266,13 +2285,13 @@ Public Class NewProcessTable_Activity
             CLV.Rows.Add()
             For iLen As Integer = 1 To Len(PrimerData(c1))
                 If Mid(PrimerData(c1), iLen, 1) = vbTab Then
-                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
                     SimvPhrase = ""
                     ColCount += 1
                 Else
                     SimvPhrase += Mid(PrimerData(c1), iLen, 1)
                 End If
-                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
             Next
         Next
     End Sub
@@ -2432,13 +2451,13 @@ Public Class NewProcessTable_Activity
             CLV.Rows.Add()
             For iLen As Integer = 1 To Len(PrimerData(c1))
                 If Mid(PrimerData(c1), iLen, 1) = vbTab Then
-                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
                     SimvPhrase = ""
                     ColCount += 1
                 Else
                     SimvPhrase += Mid(PrimerData(c1), iLen, 1)
                 End If
-                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
             Next
         Next
     End Sub
@@ -2543,13 +2562,13 @@ Public Class NewProcessTable_Activity
             CLV.Rows.Add()
             For iLen As Integer = 1 To Len(PrimerData(c1))
                 If Mid(PrimerData(c1), iLen, 1) = vbTab Then
-                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                    CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
                     SimvPhrase = ""
                     ColCount += 1
                 Else
                     SimvPhrase += Mid(PrimerData(c1), iLen, 1)
                 End If
-                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf)
+                CLV.Item(ColCount, c1 - 1).Value = SimvPhrase.Replace("galnevanCrLf", vbCrLf).Replace("lsvCrLf", vbCrLf)
             Next
         Next
     End Sub

@@ -72,7 +72,7 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>The next message boxes are answered with these buttons, in order.</summary>
+    ''' <summary>The next message boxes and file dialogs are answered with these buttons, in order.</summary>
     Public Sub Answer(ParamArray texts As String())
         For Each t In texts
             answers.Enqueue(t)
@@ -84,17 +84,50 @@ Friend Module Ui
     Private Sub answerTimer_Tick(sender As Object, e As EventArgs) Handles answerTimer.Tick
         If answers.Count = 0 Then answerTimer.Stop() : Return
         For Each f As Form In Application.OpenForms
-            If f.GetType().FullName.Contains("MessageBox") AndAlso f.Visible Then
+            If (f.GetType().FullName.Contains("MessageBox") OrElse f.GetType().FullName.Contains("DialogForm")) AndAlso f.Visible Then
                 Dim buttons = f.Controls.OfType(Of Button)().OrderBy(Function(b) b.Left).ToList()
                 Dim target = buttons.FirstOrDefault(Function(b) b.Text = answers.Peek())
                 If target Is Nothing Then Return
-                Seen.Add(String.Join("|", buttons.Select(Function(b) b.Text)) & ": " & String.Join(" ", f.Controls.OfType(Of Control)().Where(Function(c) Not TypeOf c Is Button).Select(Function(c) c.Text)) & f.Text)
+                Dim texts = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) x.GetValue(f))
+                Seen.Add(String.Join("|", buttons.Select(Function(b) b.Text)) & ": " & f.Text & ": " & String.Join(" ", texts))
                 answers.Dequeue()
                 target.PerformClick()
                 Return
             End If
         Next
     End Sub
+
+    ''' <summary>Opens the chart from Main as a user does and answers the licence prompt with «ТЕСТОВЫЙ».</summary>
+    Public Function OpenChart() As NewProcessTable_Activity
+        FreshStart()
+        Answer("ТЕСТОВЫЙ", "OK")
+        Click(Forms.Main.Label3)
+        Return Forms.NewProcessTable_Activity
+    End Function
+
+    ''' <summary>Loads example n (1 to 5) from the chart's Examples menu, answering its question with Yes.</summary>
+    Public Sub LoadExample(chart As NewProcessTable_Activity, n As Integer)
+        Answer("Yes")
+        Dim items = {chart.Primer01, chart.Primer2, chart.Primer3, chart.Primer4, chart.Primer5}
+        items(n - 1).PerformClick()
+        Pump()
+    End Sub
+
+    ''' <summary>Opens the calculator for a chart cell through the chart's menu item «редактировать».</summary>
+    Public Function EditCell(chart As NewProcessTable_Activity, column As Integer, row As Integer) As Elements_Layout
+        chart.CLV.CurrentCell = chart.CLV(column, row)
+        MenuClick(chart.ContextMenuStrip1, chart.Menu_Edit)
+        Return Forms.Elements_Layout
+    End Function
+
+    Public Sub MenuClick(menu As ContextMenuStrip, item As ToolStripItem)
+        Raise(menu, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+    End Sub
+
+    ''' <summary>Calls a method of the program, private ones included.</summary>
+    Public Function [Call](target As Object, name As String, ParamArray args As Object()) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
+    End Function
 
     ''' <summary>Raises a control's Click as a mouse click does.</summary>
     Public Sub Click(c As Control)
