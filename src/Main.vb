@@ -73,7 +73,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub Main_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        ' The version information downloaded at start names the current version.
+        ' The notice shows when the version information downloaded at start names another version.
         If StartForm.sourcestring <> "" And StartForm.sourcestring.IndexOf(Application.ProductVersion) < 0 Then
             Label9.Text = "Доступна новая версия приложения"
             Label9.Visible = True
