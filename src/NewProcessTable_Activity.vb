@@ -411,14 +411,15 @@ Public Class NewProcessTable_Activity
 
     ''' <summary>
     ''' Under Mono, AutoSizeRowsMode leaves every row one line high, and the padded cells then show
-    ''' no text, so the row is given the height of its tallest cell text here.
+    ''' no text, so the row is given the height of its tallest cell text here. Mono draws no line
+    ''' that does not fit whole: with the padding it needs 4 px beyond the measured lines.
     ''' </summary>
     Private Sub CLV_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles CLV.CellValueChanged
         If e.RowIndex < 0 Then Exit Sub
         Dim h As Integer = CLV.RowTemplate.Height
         For Each c As DataGridViewCell In CLV.Rows(e.RowIndex).Cells
             Dim st As DataGridViewCellStyle = c.InheritedStyle
-            Dim t As Integer = st.Padding.Vertical + 2
+            Dim t As Integer = st.Padding.Vertical + 4
             For Each line As String In (c.Value & "").Split(vbLf)
                 t += TextRenderer.MeasureText(line, st.Font, New Size(c.OwningColumn.Width - st.Padding.Horizontal, 0), TextFormatFlags.WordBreak).Height
             Next

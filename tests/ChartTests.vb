@@ -40,6 +40,20 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub RowsWithOneLineAreTallEnoughForTheirTextToBeDrawn()
+        Ui.Run(Sub()
+                   Dim chart = Ui.OpenChart()
+                   chart.CLV(1, 0).Value = "Test op"
+                   Dim bmp As New Bitmap(chart.CLV.Width, chart.CLV.Height)
+                   chart.CLV.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                   For Each c In {chart.CLV(0, 0), chart.CLV(1, 0), chart.CLV(0, 8)}
+                       Dim r = chart.CLV.GetCellDisplayRectangle(c.ColumnIndex, c.RowIndex, False)
+                       Assert.Contains(Enumerable.Range(r.Left, r.Width).SelectMany(Function(x) Enumerable.Range(r.Top, r.Height).Select(Function(y) bmp.GetPixel(x, y).R)), Function(red) red < 100)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TextColumnsAreEditedInPlace()
         Ui.Run(Sub()
                    Dim chart = Ui.OpenChart()
