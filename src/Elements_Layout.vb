@@ -30,7 +30,7 @@ Public Class Elements_Layout
         RichTextBox1.Left = Panel1.Left + Panel1.Width + 2
         ' The width comes from StartForm's client area, not this form's.
         RichTextBox1.Width = StartForm.ClientSize.Width - RichTextBox1.Left
-        RichTextBox1.Height = Button2.Top + Button2.Height
+        RichTextBox1.Height = Button2.Top + Button2.Height - RichTextBox1.Top
 
         'Текст с описанием правил, вносящихся в панель
         RichTextBox1.Rtf = TextBox1.Text
@@ -401,7 +401,7 @@ Public Class Elements_Layout
                     P_Contr.Visible = True
                     'Панель заполняем
                     Contr_LAB.Text = Main.a(ii, 3, 3 + Contr_CB.SelectedIndex)
-                    HLab = xP.MeasureString(Contr_LAB.Text, Contr_CB.Font, Contr_CB.Width).Height + 5
+                    HLab = xP.MeasureString(Contr_LAB.Text, Contr_LAB.Font, Contr_LAB.Width).Height + 5
                     Contr_LAB.ClientSize = New Size(Contr_LAB.ClientRectangle.Width, HLab)
 
                     If HLab + 25 > 56 Then P_Contr.Height = HLab + 25
@@ -475,6 +475,7 @@ Public Class Elements_Layout
                     Main.eStesn = -1
                 ElseIf Ind < 0 Then
                     Ind = 0
+                    Stesn_CB.SelectedIndex = Ind
                 End If
 
                 Select Case ii
@@ -610,6 +611,7 @@ Public Class Elements_Layout
                 P_Stesn.Top = MM(6, 1)
                 P_Ser.Top = MM(7, 1)
 
+                xP.Dispose()
                 NowCalc = False
             End If
         End If
@@ -850,11 +852,13 @@ Public Class Elements_Layout
 
     ''' <summary>
     ''' A close from the window's close box runs the cancel handler. Button1 and Button2 hide the
-    ''' form before they close it, so an accepted result is kept. It never sets Cancel, so the form
-    ''' closes whatever the answer, and only the reset of eVrem and eNAM depends on it.
+    ''' form before they close it, so an accepted result is kept, and the Close that Button2 calls
+    ''' from here finds the form hidden and does nothing more. A No to the cancel question keeps the
+    ''' form open, as it does from Button2.
     ''' </summary>
     Private Sub Elements_Layout_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If Me.Visible Then Button2_Click(Button2, e)
+        e.Cancel = Me.Visible
     End Sub
 #End Region
 

@@ -8,6 +8,8 @@ Public Class Help_Activity
     End Sub
 
     Private Sub Help_Activity_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' As in KoeffSovm_Activity, the Close called here finds the form hidden and returns at once.
+        If Me.Visible = False Then Exit Sub
         Me.Hide()
         Me.Close()
     End Sub

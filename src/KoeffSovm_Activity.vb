@@ -594,7 +594,12 @@ Public Class KoeffSovm_Activity
         pi.SetValue(dgv, chto, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' The Close called here raises Closing again; the form is hidden by then, so that call returns
+    ''' at once.
+    ''' </summary>
     Private Sub KoeffSovm_Activity_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+        If Me.Visible = False Then Exit Sub
         Me.Hide()
         Me.Close()
     End Sub

@@ -334,7 +334,7 @@ Public Class NewProcessTable_Activity
                 ' The source column is kept so that paste can check whether the data fits the
                 ' target column.
                 CopyCol = CLV.CurrentCell.ColumnIndex
-                CopyText = CLV.CurrentCell.Value
+                CopyText = CLV.CurrentCell.Value & ""
             Case "Menu_PasteCell"                       'Вставить ячейку из буфера
                 ContextMenuStrip1.Hide()
                 Select Case CLV.CurrentCell.ColumnIndex
@@ -607,9 +607,11 @@ Public Class NewProcessTable_Activity
     ''' <summary>
     ''' Asks for confirmation only when this form is the active MDI child. On Yes, it clears the
     ''' shared Main.e* fields, so the next chart does not start with this edit state, and it saves
-    ''' the nine column widths. On No, the close is cancelled.
+    ''' the nine column widths. On No, the close is cancelled. The Close called on Yes finds the form
+    ''' hidden and returns at once.
     ''' </summary>
     Private Sub NewProcessTable_Activity_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        If Me.Visible = False Then Exit Sub
         If StartForm.ActiveMdiChild.Name = Me.Name Then
             If MsgBox("Закрыть текущую Карту трудового процесса?", vbYesNo) = vbYes Then
                 Main.eRow = 0
@@ -986,10 +988,12 @@ Public Class NewProcessTable_Activity
                 SummaZap += Time_Base(Y, SH)
                 SummaStr += Time_Base(Y, SH)
             Next
-            ' Column 8 is written only for rows with a positive total. It is never saved to file
-            ' and is rebuilt by every run.
+            ' Column 8 shows the total of a row with a positive total and is emptied otherwise. It
+            ' is never saved to file and is rebuilt by every run.
             If SummaStr > 0 Then
                 CLV.Item(8, Y).Value = Format(SummaStr, "0.000").Replace(",", ".") + " т.д.м."
+            Else
+                CLV.Item(8, Y).Value = Nothing
             End If
         Next
 

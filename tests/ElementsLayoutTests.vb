@@ -65,6 +65,21 @@ Public Class ElementsLayoutTests
                    Assert.Equal(3, calc.Stesn_CB.Items.Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CrowdingIsCountedFromItsFirstOptionWhenTheListOpensAfterACrowdedCellWithNoSelection()
+        Ui.Run(Sub()
+                   Dim chart = Ui.OpenChart()
+                   chart.CLV(3, 0).Value = "5" & vbCrLf & "ВРР (S100) (СТ2;Т1)" & vbCrLf & "Вращать рукой (ВРР)"
+                   Ui.Answer("Yes")
+                   Ui.Click(Ui.EditCell(chart, 3, 0).Button2)
+                   Ui.Click(Forms.Main.Label1)
+                   Dim calc = Forms.Elements_Layout
+                   calc.Spis.SelectedItem = "Вращать рукой (ВРР)"
+                   Assert.Equal(0, calc.Stesn_CB.SelectedIndex)
+                   Assert.Contains("СТ1; ", calc.Kod.Text)
+               End Sub)
+    End Sub
     <Fact>
     Public Sub EditFromAChartCellPresetsItsFactorsAndConditionsAndGivesTheCellsNormAndCode()
         Ui.Run(Sub()
