@@ -547,7 +547,7 @@ Public Class KoeffSovm_Activity
             ' The designer's col1 is already at index 0, so array column II becomes grid column II
             ' - 1. The names col2..col23 keep the grid names unique even though the headers НК and
             ' НП appear twice.
-            KT.Columns.Add("col" & CStr(II), DataArray(1, II))
+            KT.Columns.Add("col" & II, DataArray(1, II))
         Next
 
         For II = 2 To 23

@@ -118,7 +118,7 @@ Public Class NewProcessTable_Activity
     ''' </summary>
     Private Sub CLV_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles CLV.CellMouseClick
         If e.RowIndex >= 0 Then
-            If e.Button = MouseButtons.Right = True Then
+            If e.Button = MouseButtons.Right Then
                 For i = 0 To ContextMenuStrip1.Items.Count - 1
                     ContextMenuStrip1.Items(i).Enabled = True
                 Next
@@ -1268,7 +1268,7 @@ Public Class NewProcessTable_Activity
             Dim SRC_(RezaltStr.Count, 8) As String 'Описание таблицы массива-промежуточной переменной "Строки=Рассказываемый материал, 1-8" для приёма данных из CSV-формата таблицы
             '
             For Stroka_Of_Csv = 0 To RezaltStr.Count - 2
-                Dim strLine As String = RezaltStr(Stroka_Of_Csv).ToString           'Перекладка значения строки в промежуточную переменную
+                Dim strLine As String = RezaltStr(Stroka_Of_Csv)           'Перекладка значения строки в промежуточную переменную
                 ' Tabs are swapped for "|" and the positions of the first seven are found. A
                 ' missing one gives -1, and the Substring below then throws.
                 strLine = strLine.Replace(vbTab, "|")   'Замена символа <Таб> для его устранения из последующей работы парсера

@@ -8,8 +8,7 @@ Public Class StartForm
         ' Any download failure is ignored and sourcestring stays empty.
         Try
             Dim client = New WebClient()
-            Dim content = client.DownloadString("https://app.vendor.example/versioninfo.html")
-            sourcestring = content
+            sourcestring = client.DownloadString("https://app.vendor.example/versioninfo.html")
         Catch
         End Try
 
