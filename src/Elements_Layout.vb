@@ -840,9 +840,9 @@ Public Class Elements_Layout
                 dvig = "движений глазами"
         End Select
 
-        ' Style 4 is Yes/No. eRow is zero-based, hence the + 1 in the message. An eCol outside 3–7
-        ' leaves the wording empty.
-        go = MsgBox("Внести изменения для " & dvig & " в " & (Main.eRow + 1) & " строке КАРТЫ ТРУДОВОГО ПРОЦЕССА. Отменить эти изменения в этой версии приложения будет невозможно." & vbNewLine & vbNewLine & "Внести изменения?", 4, "Внимание!")
+        ' eRow is zero-based, hence the + 1 in the message. An eCol outside 3–7 leaves the wording
+        ' empty.
+        go = MsgBox("Внести изменения для " & dvig & " в " & (Main.eRow + 1) & " строке КАРТЫ ТРУДОВОГО ПРОЦЕССА. Отменить эти изменения в этой версии приложения будет невозможно." & vbNewLine & vbNewLine & "Внести изменения?", MsgBoxStyle.YesNo, "Внимание!")
         If go = vbYes Then
             Me.Hide()
             Me.Close()
