@@ -1001,7 +1001,7 @@ Public Class NewProcessTable_Activity
         ' as 0.06 s. Example: 250 т.д.м. gives "Норматив времени = 15.000 сек. (250.000 т.д.м.)".
         ' openDATAFile relies on this text containing "Норма".
         Lbl_Norma.Text = "Норматив времени = " + Format((SummaZap / 1000) * 60, "0.000").Replace(",", ".") + " сек. (" + Format(SummaZap, "0.000").Replace(",", ".") + " т.д.м.)"
-        ' The Activated and Resize handlers write Main.eVrem into the current cell whenever it is
+        ' The Activated and Resize handlers write Main.eVrem into the edited cell whenever it is
         ' above zero, so this reset has to stay at the end of CALC.
         Main.eVrem = 0.0    'Сбросить переменную ввода чтобы не было дублирование при следующем застраивании таблицы
     End Sub
