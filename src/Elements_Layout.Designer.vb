@@ -52,7 +52,7 @@ Partial Class Elements_Layout
         Me.P_Ostor = New System.Windows.Forms.Panel()
         Me.Ostor_CB = New System.Windows.Forms.ComboBox()
         Me.Ostor_LAB = New System.Windows.Forms.Label()
-        Me.Lsbe = New System.Windows.Forms.Label()
+        Me.Ostor_Caption = New System.Windows.Forms.Label()
         Me.P7 = New System.Windows.Forms.Panel()
         Me.et_F = New System.Windows.Forms.TextBox()
         Me.Lab_P7 = New System.Windows.Forms.Label()
@@ -377,7 +377,7 @@ Partial Class Elements_Layout
         '
         Me.P_Ostor.Controls.Add(Me.Ostor_CB)
         Me.P_Ostor.Controls.Add(Me.Ostor_LAB)
-        Me.P_Ostor.Controls.Add(Me.Lsbe)
+        Me.P_Ostor.Controls.Add(Me.Ostor_Caption)
         Me.P_Ostor.Location = New System.Drawing.Point(0, 369)
         Me.P_Ostor.Name = "P_Ostor"
         Me.P_Ostor.Size = New System.Drawing.Size(832, 56)
@@ -403,14 +403,14 @@ Partial Class Elements_Layout
         Me.Ostor_LAB.Text = "Расстояние перемещения руки или предмета, S, мм .........................................." & _
     "................................................"
         '
-        'Lsbe
+        'Ostor_Caption
         '
-        Me.Lsbe.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold)
-        Me.Lsbe.Location = New System.Drawing.Point(1, 3)
-        Me.Lsbe.Name = "Lsbe"
-        Me.Lsbe.Size = New System.Drawing.Size(457, 20)
-        Me.Lsbe.TabIndex = 3
-        Me.Lsbe.Text = "Наличие осторожности:"
+        Me.Ostor_Caption.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.Ostor_Caption.Location = New System.Drawing.Point(1, 3)
+        Me.Ostor_Caption.Name = "Ostor_Caption"
+        Me.Ostor_Caption.Size = New System.Drawing.Size(457, 20)
+        Me.Ostor_Caption.TabIndex = 3
+        Me.Ostor_Caption.Text = "Наличие осторожности:"
         '
         'P7
         '
@@ -893,7 +893,7 @@ Partial Class Elements_Layout
     Friend WithEvents P_Ostor As System.Windows.Forms.Panel
     Friend WithEvents Ostor_CB As System.Windows.Forms.ComboBox
     Friend WithEvents Ostor_LAB As System.Windows.Forms.Label
-    Friend WithEvents Lsbe As System.Windows.Forms.Label
+    Friend WithEvents Ostor_Caption As System.Windows.Forms.Label
     Friend WithEvents P_Contr As System.Windows.Forms.Panel
     Friend WithEvents Contr_CB As System.Windows.Forms.ComboBox
     Friend WithEvents Contr_LAB As System.Windows.Forms.Label
