@@ -587,11 +587,11 @@ Public Class KoeffSovm_Activity
     ''' DoubleBuffered is a protected member of Control, so it is set through reflection with the
     ''' NonPublic flag. Turning it on reduces flicker when the grid scrolls and repaints.
     ''' </summary>
-    Public Sub EnableDoubleBuffered(ByVal dgv As DataGridView, ByVal chto As Boolean)
+    Public Sub EnableDoubleBuffered(ByVal dgv As DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = dgv.[GetType]()
         Dim pi As PropertyInfo = dgvType.GetProperty("DoubleBuffered", BindingFlags.Instance Or BindingFlags.NonPublic)
         ' The last argument is Nothing because DoubleBuffered is not an indexed property.
-        pi.SetValue(dgv, chto, Nothing)
+        pi.SetValue(dgv, setting, Nothing)
     End Sub
 
     ''' <summary>

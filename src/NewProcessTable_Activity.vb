@@ -105,10 +105,10 @@ Public Class NewProcessTable_Activity
     ''' NonPublic flag. The grid is then drawn off-screen before display, which reduces flicker when
     ''' many wrapped rows are repainted.
     ''' </summary>
-    Sub EnableDoubleBuffered(ByVal dgv As DataGridView, ByVal chto As Boolean)
+    Sub EnableDoubleBuffered(ByVal dgv As DataGridView, ByVal setting As Boolean)
         Dim dgvType As Type = dgv.[GetType]()
         Dim pi As Reflection.PropertyInfo = dgvType.GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        pi.SetValue(dgv, chto, Nothing)
+        pi.SetValue(dgv, setting, Nothing)
     End Sub
 
     ''' <summary>
